@@ -1,0 +1,64 @@
+Public Class frmAbout
+
+    Public p As New Process
+
+    Private Sub rtxAbout_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles rtxAbout.LinkClicked
+        ' Starts the browser with the clicked link text.
+        p = Process.Start("IExplore.exe", e.LinkText)
+    End Sub
+
+    Private Sub RichTextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rtxAbout.TextChanged
+
+    End Sub
+
+    Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        Dim sLine As String
+        Dim sColor As Color
+        Dim sFont As Font
+        Dim nStart As Short = 0
+
+        sLine = "This program was developed by" & vbNewLine
+        sFont = New Font("Arial", 14, FontStyle.Regular, GraphicsUnit.Point)
+        sColor = Color.Blue
+        ' Setting font and colour on an empty selection before SelectedText makes only the
+        ' inserted line take that format.
+        rtxAbout.Select(nStart, 0)
+        rtxAbout.SelectionIndent = 15
+        rtxAbout.SelectionFont = sFont
+        rtxAbout.SelectionColor = sColor
+        rtxAbout.SelectedText = sLine
+        ' vbNewLine is two characters, but the RichTextBox stores a line break as one, so subtract
+        ' 1 to land at the end of the text. For example, the 29-character first line plus
+        ' vbNewLine is 31, giving 30.
+        nStart = nStart + sLine.Length - 1
+
+        sLine = "J. Doe" & vbNewLine
+        sFont = New Font("microsoft sans serif", 14, FontStyle.Regular, GraphicsUnit.Point)
+        sColor = Color.Green
+        rtxAbout.Select(nStart, 0)
+        rtxAbout.SelectionFont = sFont
+        rtxAbout.SelectionColor = sColor
+        rtxAbout.SelectedText = sLine
+        nStart = nStart + sLine.Length - 1
+
+        sLine = "Website: http://jdoe.example" & vbNewLine
+        sFont = New Font("courier new", 12, FontStyle.Bold, GraphicsUnit.Point)
+        sColor = Color.SeaGreen
+        rtxAbout.Select(nStart, 0)
+        rtxAbout.SelectionFont = sFont
+        rtxAbout.SelectionColor = sColor
+        rtxAbout.SelectedText = sLine
+        nStart = nStart + sLine.Length - 1
+
+        sLine = "E-mail: jdoe@jdoe.example" & vbNewLine
+        sFont = New Font("courier new", 12, FontStyle.Bold, GraphicsUnit.Point)
+        sColor = Color.Blue
+        rtxAbout.Select(nStart, 0)
+        rtxAbout.SelectionFont = sFont
+        rtxAbout.SelectionColor = sColor
+        rtxAbout.SelectedText = sLine
+        nStart = nStart + sLine.Length - 1
+
+    End Sub
+End Class
