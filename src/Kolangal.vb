@@ -310,6 +310,58 @@ Public Class Kolangal
         End If
     End Sub
 
+    Private Sub btnCompute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' The inverse of what BackgroundWorker1_RunWorkerCompleted restores. Pause lies over the
+        ' disabled Compute button.
+        btnPause.BringToFront()
+        btnPause.Visible = True
+        btnStop.Visible = True
+        btnCompute.Enabled = False
+        btnLnColor.Visible = False
+        BtnBgColor.Visible = False
+        txtLineWidth.Visible = False
+        lblLineWidth.Visible = False
+        lblStatus.Visible = True
+        pgbConstruct.Visible = True
+        ' The timer reads the track arrays, which are built anew below.
+        Timer1.Stop()
+        ' A radius typed in its box is drawn from now on.
+        SunOrbit = New Rectangle(CInt(PictureBox2.Width / 2) - radius1, CInt(PictureBox2.Height / 2) - radius1, radius1 * 2, radius1 * 2)
+        PlanetOrbit = New Rectangle(CInt(PictureBox2.Width / 2) - radius2, CInt(PictureBox2.Height / 2) - radius2, radius2 * 2, radius2 * 2)
+
+        ' The track closes when both points are back at their start at the same time. With the
+        ' defaults LCM(1, 1.4) = 7 = 7 x 1 = 5 x 1.4, so the outer makes 7 turns and the inner 5,
+        ' in a time of 2 x Pi x 7 / 1.4. With the outer at rest one turn of the inner closes the
+        ' track, and with both at rest there is no step to compute.
+        Dim Abs1 As Double = Math.Abs(CDbl(speed1))
+        Dim Abs2 As Double = Math.Abs(CDbl(speed2))
+        TotTime = 0
+        If Abs2 <> 0 Then
+            TotTime = 2 * Math.PI * LCM(Abs1, Abs2) / (Abs1 * Abs2)
+        ElseIf Abs1 <> 0 Then
+            TotTime = 2 * Math.PI / Abs1
+        End If
+        ' NrOfPtsPerCircle steps for each turn of the faster point
+        NrOfSteps = CInt(NrOfPtsPerCircle * TotTime * Math.Max(Abs1, Abs2) / (2 * Math.PI))
+        dt = TotTime / NrOfSteps
+        pgbConstruct.Maximum = NrOfSteps
+
+        ' The starting position is stored at index 0, as if it were reported at time 0.
+        Erase relTrack, SunTrack, PlanetTrack, RelTrackTime
+        StepNr = -1
+        Dim start As New PS.currentAngles
+        start.currentAngle1 = Angle1
+        start.currentAngle2 = Angle2
+        start.time = 0
+        start.StepNr = 0
+        start.NrOfSteps = NrOfSteps
+        BackgroundWorker1_ProgressChanged(sender, New ProgressChangedEventArgs(0, start))
+
+        ' A run starts as a resume from step 0; a Pause left over from an earlier run is reset.
+        programPaused = True
+        btnPause_Click(sender, e)
+    End Sub
+
     Private Sub btnPause_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPause.Click
         ' Xor True flips the flag, so each click toggles between pause and resume.
         programPaused = programPaused Xor True 'invert status
@@ -329,6 +381,9 @@ Public Class Kolangal
             PS1.speed1 = speed1
             PS1.time = time
             PS1.SpeedRatio = SpeedRatio
+            ' The run goes on from StepNr with the same step size.
+            PS1.dt = dt
+            PS1.NrOfSteps = NrOfSteps - StepNr
 
             BackgroundWorker1.RunWorkerAsync(PS1)
 
@@ -337,6 +392,9 @@ Public Class Kolangal
 
     Private Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
         BackgroundWorker1.CancelAsync()
+        ' A paused run has no RunWorkerCompleted to come, so Pause and Stop are hidden here.
+        btnPause.Visible = False
+        btnStop.Visible = False
         btnCompute.Enabled = True
         btnLnColor.Visible = True
         BtnBgColor.Visible = True
@@ -421,6 +479,34 @@ Public Class Kolangal
         Dim PS1 As PS = CType(e.Argument, PS)
         PS1.Revolve(worker, e)
 
+    End Sub
+
+    Private Sub BackgroundWorker1_ProgressChanged(ByVal sender As Object, ByVal e As ProgressChangedEventArgs)
+        Dim angles As PS.currentAngles = e.UserState
+        ' A resumed run numbers its steps from 1 again over the steps that remain, and the first
+        ' time its message queue grows Mono hands on the reports out of order. So each step is
+        ' stored at its own index, and StepNr and time are those of the last step reached.
+        Dim i = NrOfSteps - angles.NrOfSteps + angles.StepNr
+        If i > StepNr Then
+            StepNr = i
+            time = angles.time
+            ReDim Preserve relTrack(StepNr), SunTrack(StepNr), PlanetTrack(StepNr), RelTrackTime(StepNr)
+        End If
+        ' Centre points of the two objects on their orbits in PictureBox2
+        SunTrack(i) = New PointF(PictureBox2.Width / 2 + radius1 * Math.Cos(angles.currentAngle1), PictureBox2.Height / 2 + radius1 * Math.Sin(angles.currentAngle1))
+        PlanetTrack(i) = New PointF(PictureBox2.Width / 2 + radius2 * Math.Cos(angles.currentAngle2), PictureBox2.Height / 2 + radius2 * Math.Sin(angles.currentAngle2))
+        ' The outer object seen from the inner one, around the centre of PictureBox1
+        relTrack(i) = New PointF(PictureBox1.Width / 2 + PlanetTrack(i).X - SunTrack(i).X, PictureBox1.Height / 2 + PlanetTrack(i).Y - SunTrack(i).Y)
+        RelTrackTime(i) = angles.time
+
+        pgbConstruct.Value = StepNr
+        lblStatus.Text = "Step " & StepNr & " of " & NrOfSteps
+        lblStatus.Refresh()
+        Sun.X = SunTrack(i).X - SunHalfWidth
+        Sun.Y = SunTrack(i).Y - SunHalfHeight
+        Planet.X = PlanetTrack(i).X - PlanetHalfWidth
+        Planet.Y = PlanetTrack(i).Y - PlanetHalfHeight
+        PictureBox2.Refresh()
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, _

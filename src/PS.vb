@@ -29,6 +29,9 @@ Public Class PS
             currentAngles.time = time
             currentAngles.NrOfSteps = NrOfSteps
             worker.ReportProgress(0, currentAngles)
+            ' A short rest each step keeps the reports no faster than the form draws them, so that
+            ' a click on Pause or Stop is taken while the run goes on.
+            System.Threading.Thread.Sleep(1)
         Next
     End Sub
 

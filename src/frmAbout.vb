@@ -28,10 +28,10 @@ Public Class frmAbout
         rtxAbout.SelectionFont = sFont
         rtxAbout.SelectionColor = sColor
         rtxAbout.SelectedText = sLine
-        ' vbNewLine is two characters, but the RichTextBox stores a line break as one, so subtract
-        ' 1 to land at the end of the text. For example, the 29-character first line plus
-        ' vbNewLine is 31, giving 30.
-        nStart = nStart + sLine.Length - 1
+        ' The caret now stands at the end of the inserted line, where the next line goes. It is
+        ' read back, because the RichTextBox stores vbNewLine as one character on Windows and as
+        ' two under Mono.
+        nStart = rtxAbout.SelectionStart
 
         sLine = "J. Doe" & vbNewLine
         sFont = New Font("microsoft sans serif", 14, FontStyle.Regular, GraphicsUnit.Point)
@@ -40,7 +40,7 @@ Public Class frmAbout
         rtxAbout.SelectionFont = sFont
         rtxAbout.SelectionColor = sColor
         rtxAbout.SelectedText = sLine
-        nStart = nStart + sLine.Length - 1
+        nStart = rtxAbout.SelectionStart
 
         sLine = "Website: http://jdoe.example" & vbNewLine
         sFont = New Font("courier new", 12, FontStyle.Bold, GraphicsUnit.Point)
@@ -49,7 +49,7 @@ Public Class frmAbout
         rtxAbout.SelectionFont = sFont
         rtxAbout.SelectionColor = sColor
         rtxAbout.SelectedText = sLine
-        nStart = nStart + sLine.Length - 1
+        nStart = rtxAbout.SelectionStart
 
         sLine = "E-mail: jdoe@jdoe.example" & vbNewLine
         sFont = New Font("courier new", 12, FontStyle.Bold, GraphicsUnit.Point)
@@ -58,7 +58,7 @@ Public Class frmAbout
         rtxAbout.SelectionFont = sFont
         rtxAbout.SelectionColor = sColor
         rtxAbout.SelectedText = sLine
-        nStart = nStart + sLine.Length - 1
+        nStart = rtxAbout.SelectionStart
 
     End Sub
 End Class
