@@ -100,8 +100,8 @@ Public Class Kolangal
         Sun.Y = SunOrbit.Y + radius1 + (radius1 * Math.Sin(Angle1)) - Sun.Width / 2
         Planet.X = PlanetOrbit.X + radius2 + (radius2 * Math.Cos(Angle2)) - Planet.Width / 2
         Planet.Y = PlanetOrbit.Y + radius2 + (radius2 * Math.Sin(Angle2)) - Planet.Width / 2
-        relPlanet.X = radius2 * Math.Cos(Angle2) - radius1 * Math.Cos(Angle1) + PictureBox1.Width / 2 - relPlanet.Width / 2 + PictureBox1.Width / 2
-        relPlanet.Y = radius2 * Math.Sin(Angle2) - radius1 * Math.Sin(Angle1) + PictureBox1.Height / 2 - relPlanet.Height / 2 + PictureBox1.Height / 2
+        relPlanet.X = radius2 * Math.Cos(Angle2) - radius1 * Math.Cos(Angle1) + PictureBox1.Width / 2 - relPlanet.Width / 2
+        relPlanet.Y = radius2 * Math.Sin(Angle2) - radius1 * Math.Sin(Angle1) + PictureBox1.Height / 2 - relPlanet.Height / 2
 
     End Sub
 
@@ -187,17 +187,18 @@ Public Class Kolangal
     End Sub
 
     Private Sub txtSpeed1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSpeed1.Validated
-        If ckbLockSpeed.Checked = True And cmbLockSpeed2.Checked = True Then
-            If txtSpeed1.Text <> "" And IsNumeric(txtSpeed1.Text) Then
+        If txtSpeed1.Text <> "" And IsNumeric(txtSpeed1.Text) Then
+            If ckbLockSpeed.Checked = True And cmbLockSpeed2.Checked = True Then
                 ' Allow speed1=0 if speed2 is equal to 0
                 If Val(txtSpeed1.Text) = 0 And speed2 <> 0 Then
                     txtSpeed1.Text = speed1
                 Else
                     speed1 = Val(txtSpeed1.Text)
                     SpeedRatio = speed2 / speed1
+                    txtSpeedRatio.Text = SpeedRatio
                 End If
             Else
-                speed1 = txtSpeed1.Text
+                speed1 = Val(txtSpeed1.Text)
                 speed2 = SpeedRatio * speed1
                 txtSpeed2.Text = speed2
             End If
