@@ -198,7 +198,7 @@ Public Class Kolangal
                     txtSpeedRatio.Text = SpeedRatio
                 End If
             Else
-                speed1 = Val(txtSpeed1.Text)
+                speed1 = txtSpeed1.Text
                 speed2 = SpeedRatio * speed1
                 txtSpeed2.Text = speed2
             End If
