@@ -460,10 +460,11 @@ Public Class Kolangal
     Public Function LCM(ByVal m, ByVal n)
         Dim ans As Integer
         ans = 1
-        ' The loop looks for the smallest whole ans for which ans x n is a whole multiple of m.
+        ' The loop looks for the smallest whole ans for which ans x n is a whole multiple of m,
+        ' within a billionth of ans x n, as speeds such as -1.4 x -3 = 4.199999999999999 are not exact.
         ' For m = 4 and n = 6: ans = 1 gives Round(1.5) x 4 = 8, which is not 6; ans = 2 gives
         ' Round(3) x 4 = 12, which equals 12, so the result is 12.
-        While Math.Round(ans * n / m) * m <> ans * n
+        While Math.Abs(Math.Round(ans * n / m) * m - ans * n) > 0.000000001 * ans * n
             ans = ans + 1
         End While
         Return ans * n

@@ -87,6 +87,7 @@ Public Class StartTests
         Dim f = Open()
         Assert.Equal(12.0, CDbl(f.LCM(4, 6)))
         Assert.Equal(7.0, CDbl(f.LCM(1, 1.4)), 9)
+        Assert.Equal(21.0, CDbl(f.LCM(3, -1.4 * -3)), 9)
         Assert.Equal(12.0, CDbl(New PS().LCM(4, 6)))
         Assert.Equal(7.0, CDbl(New PS().LCM(1, 1.4)), 9)
         f.Close()
@@ -111,6 +112,12 @@ Public Class ComputeTests
         Assert.True(f.btnCompute.Enabled)
         Assert.False(f.btnPause.Visible)
         Assert.True(f.btnLnColor.Visible)
+
+        ' Inner -3 makes the outer -1.4 x -3 = 4.199999999999999: 5 inner and 7 outer turns again.
+        Enter(f.txtSpeed1, "-3")
+        f.btnCompute.PerformClick()
+        RunToEnd(f)
+        Assert.Equal(7 * 115 + 1, Track(f).Length)
         f.Close()
     End Sub
 
