@@ -194,7 +194,8 @@ Public Class Kolangal
                     txtSpeed1.Text = speed1
                 Else
                     speed1 = Val(txtSpeed1.Text)
-                    SpeedRatio = speed2 / speed1
+                    ' Both speeds 0 give SpeedRatio = 0, as in txtSpeed2_Validated, and not 0 / 0.
+                    If speed1 = 0 Then SpeedRatio = 0 Else SpeedRatio = speed2 / speed1
                     txtSpeedRatio.Text = SpeedRatio
                 End If
             Else
@@ -324,7 +325,7 @@ Public Class Kolangal
         lblLineWidth.Visible = False
         lblStatus.Visible = True
         pgbConstruct.Visible = True
-        ' The timer reads the track arrays, which are built anew below.
+        ' The timer reads the track arrays, which are built anew below, from ShowStepNr 0 again.
         Timer1.Stop()
         ' A radius typed in its box is drawn from now on.
         SunOrbit = New Rectangle(CInt(PictureBox2.Width / 2) - radius1, CInt(PictureBox2.Height / 2) - radius1, radius1 * 2, radius1 * 2)
@@ -349,6 +350,7 @@ Public Class Kolangal
 
         ' The starting position is stored at index 0, as if it were reported at time 0.
         Erase relTrack, SunTrack, PlanetTrack, RelTrackTime
+        ShowStepNr = 0
         StepNr = -1
         Dim start As New PS.currentAngles
         start.currentAngle1 = Angle1
@@ -418,7 +420,8 @@ Public Class Kolangal
         End If
     End Sub
     Private Sub ckbShowRev_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbShowRev.CheckedChanged
-        If ckbShowRev.Checked = True Then
+        ' There is no track to show before the first Compute; RunWorkerCompleted calls this again.
+        If ckbShowRev.Checked = True And relTrack IsNot Nothing Then
             Timer1.Start()
         Else
             Timer1.Stop()

@@ -189,18 +189,26 @@ Public Class ComputeTests
     <Fact>
     Public Sub RevolvingMovesBothPointsAndTheMarkerAlongTheTrack()
         Dim f = Open()
-        f.btnCompute.PerformClick()
-        RunToEnd(f)
-        Dim sunBefore As Rectangle = Field(f, "Sun")
+        ' Checked before any Compute, the animation waits for the first track.
         f.ckbShowObjects.Checked = True
         Assert.True(f.ckbShowRev.Enabled)
         f.ckbShowRev.Checked = True
+        Assert.False(f.Timer1.Enabled)
+        f.btnCompute.PerformClick()
+        RunToEnd(f)
+        Dim sunBefore As Rectangle = Field(f, "Sun")
         PumpUntil(Function() Field(f, "ShowStepNr") >= 5)
         Dim marker As Rectangle = Field(f, "relPlanet")
         Dim onTrack = Track(f)(Field(f, "ShowStepNr") - 1)
         Assert.InRange(marker.X + marker.Width / 2 - onTrack.X, -1, 1)
         Assert.InRange(marker.Y + marker.Height / 2 - onTrack.Y, -1, 1)
         Assert.NotEqual(sunBefore, CType(Field(f, "Sun"), Rectangle))
+        ' Revolving started again during a new Compute shows the new track from its start.
+        f.btnCompute.PerformClick()
+        f.ckbShowRev.Checked = False
+        f.ckbShowRev.Checked = True
+        Assert.InRange(CInt(Field(f, "ShowStepNr")), 0, Track(f).Length - 1)
+        RunToEnd(f)
         f.ckbShowObjects.Checked = False
         Assert.False(f.Timer1.Enabled)
         f.Close()
@@ -270,6 +278,12 @@ Public Class InputTests
         Assert.Equal("-2", f.txtSpeed1.Text)
         Enter(f.txtSpeed1, "abc")
         Assert.Equal(-0.7, CDbl(Field(f, "SpeedRatio")), 9)
+        ' With the outer at rest the inner may stop too, and the ratio is then 0.
+        f.ckbLockSpeed.Checked = False
+        Enter(f.txtSpeed2, "0")
+        f.ckbLockSpeed.Checked = True
+        Enter(f.txtSpeed1, "0")
+        Assert.Equal("0", f.txtSpeedRatio.Text)
         f.Close()
     End Sub
 
