@@ -261,6 +261,10 @@ Public Class InputTests
         Assert.Equal(-2.0, CDbl(Field(f, "speed1")))
         Assert.Equal(6.0, CDbl(Field(f, "speed2")))
         Assert.Equal(-3.0, CDbl(Field(f, "SpeedRatio")))
+        ' A ratio beyond the bar's range of -100 to 100 leaves the bar at its end.
+        Enter(f.txtSpeedRatio, "150")
+        Assert.Equal("-300", f.txtSpeed2.Text)
+        Assert.Equal(100, f.hsbSpeedRatio.Value)
         f.Close()
     End Sub
 
@@ -311,6 +315,8 @@ Public Class InputTests
 
         Enter(f.txtRadius2, "90")
         Assert.Equal(90, f.hsbRadius2.Value)
+        Enter(f.txtRadius1, "150")
+        Assert.Equal(100, f.hsbRadius1.Value)
         f.btnCompute.PerformClick()
         Assert.Equal(180, CType(Field(f, "PlanetOrbit"), Rectangle).Width)
         RunToEnd(f)
