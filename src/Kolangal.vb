@@ -109,11 +109,16 @@ Public Class Kolangal
         frmAbout.Show()
     End Sub
 
+    ' A value outside the bar's range gives the nearest end of the bar.
+    Private Function BarValue(ByVal bar As ScrollBar, ByVal value As Object) As Integer
+        Return Math.Min(Math.Max(value, bar.Minimum), bar.Maximum)
+    End Function
+
     Private Sub txtRadius1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRadius1.Validated
         radius1 = Val(txtRadius1.Text)
         ' The bar keeps its default range of 0 to 100, so a radius outside it leaves the bar at its
         ' nearest end.
-        hsbRadius1.Value = Math.Min(Math.Max(radius1, hsbRadius1.Minimum), hsbRadius1.Maximum)
+        hsbRadius1.Value = BarValue(hsbRadius1, radius1)
     End Sub
 
     Private Sub hsbRadius1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsbRadius1.Scroll
@@ -131,7 +136,7 @@ Public Class Kolangal
 
     Private Sub txtRadius2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRadius2.Validated
         radius2 = Val(txtRadius2.Text)
-        hsbRadius2.Value = Math.Min(Math.Max(radius2, hsbRadius2.Minimum), hsbRadius2.Maximum)
+        hsbRadius2.Value = BarValue(hsbRadius2, radius2)
     End Sub
 
     Private Sub hsbRadius2_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsbRadius2.Scroll
@@ -216,7 +221,7 @@ Public Class Kolangal
                     txtSpeedRatio.Text = SpeedRatio
                 Else                'If hsbSpeedRatio=0 and speed2<>0 then speed1 = 0 and SpeedRatio <>0
                     ' restore old SpeedRatio value and reset end point of bar
-                    hsbSpeedRatio.Value = Math.Min(Math.Max(SpeedRatio, hsbSpeedRatio.Minimum), hsbSpeedRatio.Maximum) ' It is now sure that SpeedRatio <>0
+                    hsbSpeedRatio.Value = BarValue(hsbSpeedRatio, SpeedRatio) ' It is now sure that SpeedRatio <>0
                 End If
             Else 'If hsbSpeedRatio<>0 then SpeedRatio<>0 and the value of Speed1 can be calculated
                 SpeedRatio = hsbSpeedRatio.Value ' It is now sure that SpeedRatio <>0
@@ -256,7 +261,7 @@ Public Class Kolangal
                     ' The scroll bar holds only whole numbers from -100 up to its Maximum of 100.
                     ' A ratio of -1.4 shows as -1 on the bar, while SpeedRatio keeps -1.4. A value
                     ' outside that range leaves the bar at its nearest end.
-                    hsbSpeedRatio.Value = Math.Min(Math.Max(SpeedRatio, hsbSpeedRatio.Minimum), hsbSpeedRatio.Maximum)
+                    hsbSpeedRatio.Value = BarValue(hsbSpeedRatio, SpeedRatio)
                     speed1 = speed2 / SpeedRatio
                     txtSpeed1.Text = speed1
 
@@ -264,7 +269,7 @@ Public Class Kolangal
 
             Else 'Speed1 and/or speed2 are not locked - so change only Ratio 
                 SpeedRatio = Val(txtSpeedRatio.Text)
-                hsbSpeedRatio.Value = Math.Min(Math.Max(SpeedRatio, hsbSpeedRatio.Minimum), hsbSpeedRatio.Maximum)
+                hsbSpeedRatio.Value = BarValue(hsbSpeedRatio, SpeedRatio)
                 speed2 = speed1 * SpeedRatio
                 txtSpeed2.Text = speed2
 
