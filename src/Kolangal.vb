@@ -35,7 +35,7 @@ Public Class Kolangal
     Dim TimePerStep As Integer
     Dim relPlanetHalfWidth, relPlanetHalfHeight, SunHalfWidth, SunHalfHeight, PlanetHalfWidth, PlanetHalfHeight As Object
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Kolangal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Set graphic Parameters
         pbxBkGrndDraw2.Location = PictureBox2.Location
@@ -152,7 +152,7 @@ Public Class Kolangal
         PictureBox2.Refresh()
     End Sub
 
-    Private Sub ckbLockSpeed2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbLockSpeed.CheckedChanged
+    Private Sub ckbLockSpeed_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbLockSpeed.CheckedChanged
         If ckbLockSpeed.Checked = True Then
             cmbLockSpeed2.Enabled = True
             ' Changing Enabled does not raise CheckedChanged. The radio handlers are called
@@ -537,7 +537,7 @@ Public Class Kolangal
 
 
         'RelPlanetPosition depends on the initial position of Sun and Planet, and NOT on its radius and angle as specified as input
-        'RelPlanet parameters are therefore specified at Initialization from Form1_Load, and redefined by the computational process
+        'RelPlanet parameters are therefore specified at Initialization from Kolangal_Load, and redefined by the computational process
         Planet.X = (PictureBox2.Width - Planet.Width) / 2 + radius2 * Math.Cos(Angle2)
         Planet.Y = (PictureBox2.Height - Planet.Height) / 2 + radius2 * Math.Sin(Angle2)
         Sun.X = (PictureBox2.Width - Sun.Width) / 2 + radius1 * Math.Cos(Angle1)
@@ -577,7 +577,7 @@ Public Class Kolangal
 
     End Sub
 
-    Private Sub pbxBkGrDraw1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbxBkGrndDraw1.Paint
+    Private Sub pbxBkGrndDraw1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbxBkGrndDraw1.Paint
         ' Graphics.DrawLines needs at least two points, so an empty or one-point track draws
         ' nothing.
         If relTrack IsNot Nothing AndAlso relTrack.Length > 1 Then

@@ -7,7 +7,7 @@ Public Class frmAbout
         p = Process.Start("IExplore.exe", e.LinkText)
     End Sub
 
-    Private Sub RichTextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rtxAbout.TextChanged
+    Private Sub rtxAbout_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rtxAbout.TextChanged
 
     End Sub
 
